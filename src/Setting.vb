@@ -73,7 +73,7 @@ Public Class Setting
 
         ' Each key must already exist in appSettings, or Item returns Nothing and setting Value
         ' throws.
-        config.AppSettings.Settings.Item("font-family").Value = Main.pingfont.FontFamily.ToString
+        config.AppSettings.Settings.Item("font-family").Value = Main.pingfont.FontFamily.Name
 
         config.AppSettings.Settings.Item("font-size").Value = Main.pingfont.Size.ToString
 
@@ -155,6 +155,9 @@ Public Class Setting
         Main.Label1.Font = fontSet
         Main.Label1.ForeColor = pingcolor
         Main.setLocation(slocation)
+        Main.pingfont = fontSet
+        Main.pingColor = pingcolor
+        Main.showLocation = slocation
 
         Me.Close()
     End Sub
