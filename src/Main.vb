@@ -10,11 +10,12 @@ Public Class Main
 
     Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        Dim settings = ConfigurationManager.AppSettings
-        pingfont = New Font(settings("font-family"), CSng(settings("font-size")), CType(settings("font-style"), FontStyle))
-        Dim rgb() As String = settings("color").Split(","c)
+        ' Read as Setting writes them, so a 确定 in this process is seen by the next Load.
+        Dim settings = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None).AppSettings.Settings
+        pingfont = New Font(settings("font-family").Value, CSng(settings("font-size").Value), CType(settings("font-style").Value, FontStyle))
+        Dim rgb() As String = settings("color").Value.Split(","c)
         pingColor = Color.FromArgb(rgb(0), rgb(1), rgb(2))
-        showLocation = settings("showlocation")
+        showLocation = settings("showlocation").Value
 
         Label1.Font = pingfont
         Label1.ForeColor = pingColor
@@ -66,7 +67,7 @@ Public Class Main
     ''' </summary>
     Private Sub pingLoop()
 
-        Dim host As String = ConfigurationManager.AppSettings("host")
+        Dim host As String = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None).AppSettings.Settings("host").Value
         Dim p As New Ping
         Do
             Dim text As String
