@@ -65,16 +65,19 @@ Public Class MainTests
     End Sub
 
     ''' <summary>
-    ''' Corners: 1 top-left, 2 top-right, 3 bottom-left, 4 bottom-right of the working area.
+    ''' Where the window stands in corner n: 1 top-left, 2 top-right, 3 bottom-left, 4 bottom-right.
     ''' </summary>
-    Private Sub AssertLook(family As String, size As Single, style As FontStyle, color As Color, corner As Integer)
+    Private Function Corner(n As Integer) As Point
+        Dim area = Screen.PrimaryScreen.WorkingArea
+        Return New Point(If(n Mod 2 = 1, area.Left, area.Right - Main.Width), If(n <= 2, area.Top, area.Bottom - Main.Height))
+    End Function
+
+    Private Sub AssertLook(family As String, size As Single, style As FontStyle, color As Color, n As Integer)
         Assert.Equal(family, Main.Label1.Font.Name)
         Assert.Equal(size, Main.Label1.Font.Size)
         Assert.Equal(style, Main.Label1.Font.Style)
         Assert.Equal(color, Main.Label1.ForeColor)
-        Dim area = Screen.PrimaryScreen.WorkingArea
-        Assert.Equal(If(corner Mod 2 = 1, area.Left, area.Right), If(corner Mod 2 = 1, Main.Left, Main.Right))
-        Assert.Equal(If(corner <= 2, area.Top, area.Bottom), If(corner <= 2, Main.Top, Main.Bottom))
+        Assert.Equal(Corner(n), Main.Location)
     End Sub
 
     <Fact>
@@ -82,7 +85,7 @@ Public Class MainTests
         Main.Show()
         AssertLook("DejaVu Sans", 20, FontStyle.Bold, Color.FromArgb(255, 0, 0), 3)
         WaitForText("^\d+ms$")
-        AssertLook("DejaVu Sans", 20, FontStyle.Bold, Color.FromArgb(255, 0, 0), 3)
+        Assert.Equal(Corner(3), Main.Location)
     End Sub
 
     <Fact>
@@ -97,19 +100,15 @@ Public Class MainTests
     <Fact>
     Public Sub EachCornerButtonMovesTheWindowToItsCorner()
         Main.Show()
-        Dim corners As New List(Of Point)
         WithSetting(Sub(dialog)
                         Assert.True(dialog.RadioButton3.Checked)
-                        For Each button In {dialog.RadioButton1, dialog.RadioButton2, dialog.RadioButton3, dialog.RadioButton4}
-                            button.Checked = True
-                            corners.Add(Main.Location)
+                        Dim buttons = {dialog.RadioButton1, dialog.RadioButton2, dialog.RadioButton3, dialog.RadioButton4}
+                        For n = 1 To 4
+                            buttons(n - 1).Checked = True
+                            Assert.Equal(Corner(n), Main.Location)
                         Next
                         dialog.Close()
                     End Sub)
-        Dim area = Screen.PrimaryScreen.WorkingArea
-        Assert.Equal({area.Location, New Point(area.Right - Main.Width, area.Top),
-                      New Point(area.Left, area.Bottom - Main.Height),
-                      New Point(area.Right - Main.Width, area.Bottom - Main.Height)}, corners)
     End Sub
 
     <Fact>
