@@ -30,6 +30,8 @@ Public Class Setting
             Main.Label1.Font = FontDialog1.Font
             Main.pingfont = FontDialog1.Font
 
+        Else
+            Main.Label1.Font = Main.pingfont
         End If
 
 
