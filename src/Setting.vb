@@ -24,9 +24,7 @@ Public Class Setting
 
         FontDialog1.Font = Main.Label1.Font
 
-        Dim fd As DialogResult = FontDialog1.ShowDialog
-
-        If fd = DialogResult.OK Then
+        If FontDialog1.ShowDialog = DialogResult.OK Then
             Main.Label1.Font = FontDialog1.Font
             Main.pingfont = FontDialog1.Font
 
@@ -98,9 +96,7 @@ Public Class Setting
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
 
         ColorDialog1.Color = Main.Label1.ForeColor
-        Dim cd As DialogResult = ColorDialog1.ShowDialog
-
-        If cd = DialogResult.OK Then
+        If ColorDialog1.ShowDialog = DialogResult.OK Then
             Main.Label1.ForeColor = ColorDialog1.Color
 
             Main.pingColor = ColorDialog1.Color
